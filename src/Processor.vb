@@ -48,10 +48,10 @@ Module Processor
     End Function
 
     Private Function GetFiles(folderPath As String) As List(Of String)
-        ' Directory.GetFiles treats a three-character extension pattern as matching any extension
-        ' that starts with it, so "*.SLD" also picks up .SLDPRT, .SLDASM and .SLDDRW. Only the top
-        ' folder is searched.
-        Dim files As String() = Directory.GetFiles(folderPath, "*.SLD", SearchOption.TopDirectoryOnly)
+        ' "*.SLD*" picks up .SLDPRT, .SLDASM and .SLDDRW on every platform; Windows' rule that a
+        ' three-character extension pattern matches longer extensions doesn't hold under Mono. Only
+        ' the top folder is searched.
+        Dim files As String() = Directory.GetFiles(folderPath, "*.SLD*", SearchOption.TopDirectoryOnly)
         Dim validFiles As New List(Of String)
 
         For Each file As String In files
