@@ -15,9 +15,8 @@ Public Class SwDMApplication4
         Dim properties As New Dictionary(Of String, String)
         Try
             For Each line As String In File.ReadAllLines(fullPathName)
-                If line = String.Empty Then Continue For
                 Dim parts As String() = line.Split(New Char() {ControlChars.Tab}, 2)
-                properties(parts(0)) = If(parts.Length > 1, parts(1), String.Empty)
+                properties(parts(0)) = parts(1)
             Next
         Catch ex As Exception
             errorCode = SwDmDocumentOpenError.swDmDocumentOpenErrorFail
