@@ -104,7 +104,8 @@ Public Class Main
         Me.txtCustProp_Value.Enabled = False
     End Sub
     Private Sub cmdAbout_Click(sender As Object, e As EventArgs) Handles cmdAbout.Click
-        Dim frmAbout As New About
-        frmAbout.ShowDialog()
+        Using frmAbout As New About
+            frmAbout.ShowDialog()
+        End Using
     End Sub
 End Class

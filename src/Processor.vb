@@ -145,6 +145,16 @@ Module Processor
             Return Nothing
         End If
 
+        ' The document type follows the file's extension; any other extension stays unknown.
+        Select Case Path.GetExtension(filePath).ToUpper()
+            Case ".SLDPRT"
+                docType = SwDmDocumentType.swDmDocumentPart
+            Case ".SLDASM"
+                docType = SwDmDocumentType.swDmDocumentAssembly
+            Case ".SLDDRW"
+                docType = SwDmDocumentType.swDmDocumentDrawing
+        End Select
+
         dmDoc = dmApp.GetDocument(filePath, docType, openFileAsReadOnly, errorCode)
 
         ' dmDoc may be Nothing here, and CloseDoc allows that.

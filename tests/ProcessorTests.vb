@@ -6,7 +6,7 @@ Public Class ProcessorTests
     Private Function Open(content As String) As SwDMDocument18
         If content IsNot Nothing Then File.WriteAllText(filePath, content)
         Dim errorCode As SwDmDocumentOpenError
-        Return New SwDMApplication4().GetDocument(filePath, 0, False, errorCode)
+        Return New SwDMApplication4().GetDocument(filePath, SwDmDocumentType.swDmDocumentPart, False, errorCode)
     End Function
 
     Private Function Run(routine As String, ParamArray args As Object()) As List(Of String)

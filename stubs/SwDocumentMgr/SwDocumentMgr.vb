@@ -1,7 +1,7 @@
 ' Stand-in for the vendor's Document Manager library, which no registry serves. It holds only the
 ' members that Processor calls. The class factory is the licence check: this stand-in can validate
-' no key, so it refuses every one. Behind that check a document is a plain text file, one custom
-' property a line: the name, a tab, the value.
+' no key, so it refuses every one. Behind that check a part, assembly or drawing is a plain text
+' file, one custom property a line: the name, a tab, the value.
 
 <ProgId("SwDocumentMgr.SwDMClassFactory")>
 Public Class SwDMClassFactory
@@ -11,7 +11,11 @@ Public Class SwDMClassFactory
 End Class
 
 Public Class SwDMApplication4
-    Public Function GetDocument(fullPathName As String, docType As Integer, allowReadOnly As Boolean, ByRef errorCode As SwDmDocumentOpenError) As SwDMDocument18
+    Public Function GetDocument(fullPathName As String, docType As SwDmDocumentType, allowReadOnly As Boolean, ByRef errorCode As SwDmDocumentOpenError) As SwDMDocument18
+        If docType = SwDmDocumentType.swDmDocumentUnknown Then
+            errorCode = SwDmDocumentOpenError.swDmDocumentOpenErrorFail
+            Return Nothing
+        End If
         Dim properties As New Dictionary(Of String, String)
         Try
             For Each line As String In File.ReadAllLines(fullPathName)
@@ -78,6 +82,13 @@ End Class
 Public Enum SwDmCustomInfoType
     swDmCustomInfoUnknown
     swDmCustomInfoText
+End Enum
+
+Public Enum SwDmDocumentType
+    swDmDocumentUnknown
+    swDmDocumentPart
+    swDmDocumentAssembly
+    swDmDocumentDrawing
 End Enum
 
 Public Enum SwDmDocumentOpenError
