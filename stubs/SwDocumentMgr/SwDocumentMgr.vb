@@ -53,7 +53,7 @@ Public Class SwDMDocument18
 
     Public Function GetCustomProperty2(fieldName As String, ByRef fieldType As SwDmCustomInfoType) As String
         Dim fieldValue As String = Nothing
-        If properties.TryGetValue(fieldName, fieldValue) Then fieldType = SwDmCustomInfoType.swDmCustomInfoText
+        properties.TryGetValue(fieldName, fieldValue)
         Return fieldValue
     End Function
 
